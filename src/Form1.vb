@@ -8,10 +8,8 @@ Public Class Form1
         Try
             VersionLabel.Text = " Version " & My.Application.Info.Version.ToString
             Dim oWrkRgKy As Microsoft.Win32.RegistryKey
-            ' The key is opened writable, so this throws without write rights to this LocalMachine
-            ' key. The Catch shows the message, and Label2 keeps its designer text "STATUS".
             oWrkRgKy = My.Computer.Registry.LocalMachine.OpenSubKey(
-           "SYSTEM\CurrentControlSet\Control\Keyboard Layout", True)
+           "SYSTEM\CurrentControlSet\Control\Keyboard Layout")
 
             ' Status depends only on whether the value exists. Its contents are never checked, so
             ' any existing map reads as disabled.
