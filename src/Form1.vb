@@ -11,16 +11,17 @@ Public Class Form1
             oWrkRgKy = My.Computer.Registry.LocalMachine.OpenSubKey(
            "SYSTEM\CurrentControlSet\Control\Keyboard Layout")
 
-            ' Status depends only on whether the value exists. Its contents are never checked, so
-            ' any existing map reads as disabled.
+            ' Status depends only on whether the map holds an entry that turns a Windows key off;
+            ' other remappings in it don't count.
             Dim oVal As Object = oWrkRgKy.GetValue("Scancode Map")
-            If oVal Is Nothing Then
+            If Not MapEntries(oVal).Intersect(WindowsKeysOff).Any() Then
                 Label2.Text = "Windows Key Status: Enabled"
                 Label2.BackColor = Color.ForestGreen
             Else
                 Label2.Text = "Windows Key Status: Disabled"
                 Label2.BackColor = Color.Red
             End If
+            oWrkRgKy.Close()
 
         Catch ex As Exception
             MsgBox(ex.Message)
@@ -41,23 +42,26 @@ Public Class Form1
            "SYSTEM\CurrentControlSet\Control\Keyboard Layout", True)
 
             Dim oVal As Object = oWrkRgKy.GetValue("Scancode Map")
-            If oVal Is Nothing Then
-                oWrkRgKy.SetValue("Scancode Map", New Byte() {&H0, &H0, &H0, &H0, &H0, &H0, &H0, &H0, _
-                                              &H3, &H0, &H0, &H0, &H0, &H0, &H5B, &HE0, _
-                                              &H0, &H0, &H5C, &HE0, &H0, &H0, &H0, &H0})
+            Dim oEntries As List(Of UInteger) = MapEntries(oVal)
+            If Not oEntries.Intersect(WindowsKeysOff).Any() Then
+                ' The entries that turn both Windows keys off go in front of the map's other remappings.
+                oEntries.InsertRange(0, WindowsKeysOff)
+                oWrkRgKy.SetValue("Scancode Map", ScancodeMap(oEntries))
                 ' Label2 reflects the stored setting at once, but the keys change only at the next
                 ' sign-in.
                 Label2.Text = "Windows Key Status: Disabled"
                 Label2.BackColor = Color.Red
                 MsgBox("The changes will not be effective until you have log in the next time.", MsgBoxStyle.Information)
             Else
-                ' Deletes the whole Scancode Map value, including any mappings it held besides the
-                ' one this button writes.
-                oWrkRgKy.DeleteValue("Scancode Map")
+                ' Takes out only the entries that turn the Windows keys off; the value is deleted once
+                ' no other remapping is left in it.
+                oEntries.RemoveAll(Function(n) WindowsKeysOff.Contains(n))
+                If oEntries.Count = 0 Then oWrkRgKy.DeleteValue("Scancode Map") Else oWrkRgKy.SetValue("Scancode Map", ScancodeMap(oEntries))
                 Label2.Text = "Windows Key Status: Enabled"
                 Label2.BackColor = Color.ForestGreen
                 MsgBox("The changes will not be effective until you have log in the next time.", MsgBoxStyle.Information)
             End If
+            oWrkRgKy.Close()
         Catch ex As Exception
             MsgBox(ex.Message)
         End Try
@@ -67,5 +71,22 @@ Public Class Form1
         Me.Close()
     End Sub
 
+    ' A Scancode Map is an 8-byte header, the number of entries plus one, the 4-byte entries (new
+    ' scancode, then the key's own) and a zero entry. These two turn the left and right Windows keys off.
+    Private Shared ReadOnly WindowsKeysOff As UInteger() = {&HE05B0000UI, &HE05C0000UI}
+
+    Private Shared Function MapEntries(ByVal oMap As Byte()) As List(Of UInteger)
+        Dim oEntries As New List(Of UInteger)
+        If oMap Is Nothing Then Return oEntries
+        For i As Integer = 12 To oMap.Length - 8 Step 4
+            oEntries.Add(BitConverter.ToUInt32(oMap, i))
+        Next
+        Return oEntries
+    End Function
+
+    Private Shared Function ScancodeMap(ByVal oEntries As List(Of UInteger)) As Byte()
+        Return New Byte(7) {}.Concat(BitConverter.GetBytes(oEntries.Count + 1)).Concat(
+            oEntries.Concat({0UI}).SelectMany(Function(n) BitConverter.GetBytes(n))).ToArray()
+    End Function
 
 End Class
